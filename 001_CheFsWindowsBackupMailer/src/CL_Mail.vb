@@ -1,0 +1,179 @@
+Imports System.Net.Mail
+Imports System.Net
+''' <summary>
+''' Sends mails over SMTP using settings loaded by SMTP_Daten_Einlesen, which must run before
+''' SMTP_Mail_Send or host, sender and recipients stay empty.
+''' </summary>
+Public Class CL_Mail
+
+    Private smtp_user As String
+    Private smtp_password As String
+    Private smtp_server As String
+    Private from_name As String
+    Private from_mail As String
+    ''' <summary>
+    ''' A bound of 1000 gives 1001 slots, so a larger recipient count from the store makes the copy
+    ''' loop throw.
+    ''' </summary>
+    Private to_mail(1000) As String
+    Private cc_mail(1000) As String
+    Private bcc_mail(1000) As String
+    Private attach(1000) As String
+    Private to_mail_counter As Integer
+    Private cc_mail_counter As Integer
+    Private bcc_mail_counter As Integer
+    Private attach_mail_counter As Integer
+    Private tls As Integer
+    Private ssl As Integer
+    Private port As Integer
+    Private html As Integer
+
+    Sub SMTP_Daten_Einlesen()
+
+        Dim db As New CL_DB
+
+        db.SMTP_Daten_auslesen()
+
+        smtp_server = db.smtp_server
+        smtp_user = db.smtp_user
+        smtp_password = db.smtp_password
+        from_name = db.from_name
+        from_mail = db.from_mail
+        ssl = db.ssl
+        port = db.port
+        tls = db.tls
+
+        db.To_Mails_auslesen()
+        to_mail_counter = db.to_mail_counter
+
+        For i = 0 To to_mail_counter - 1
+            to_mail(i) = db.to_mail(i)
+        Next
+
+    End Sub
+
+    Sub SMTP_Mail_Send(ByVal MailBetreff As String, ByVal Mailbody As String, ByVal Anhang As String)
+
+        Dim htmlMsg As New MailMessage()
+
+        Dim BasicAuthenticationInfo As New System.Net.NetworkCredential()
+
+        BasicAuthenticationInfo.UserName = smtp_user
+        BasicAuthenticationInfo.Password = smtp_password
+
+        Dim i As Integer = 0
+        Dim j As Integer = 0
+
+        htmlMsg.IsBodyHtml = False
+
+        Dim smtpMsg As New System.Net.Mail.SmtpClient()
+
+        ' SecurityProtocol is process-wide, so this choice applies to every other connection in
+        ' the service; a tls value outside 0 to 2 leaves it unchanged.
+        If ssl = 1 Then
+            If tls = 0 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
+            If tls = 1 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls11
+            If tls = 2 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
+            smtpMsg.EnableSsl = True
+        Else
+            smtpMsg.EnableSsl = False
+        End If
+
+        If IsNumeric(port) = True Then
+
+            smtpMsg.Host = smtp_server
+            smtpMsg.Port = port
+
+            smtpMsg.UseDefaultCredentials = False
+            smtpMsg.Credentials = BasicAuthenticationInfo
+
+            ' An invalid sender address skips sending without raising an error.
+            If CheckMail(from_mail) = True Then
+
+                ' Any exception while building or sending, including an unreadable attachment,
+                ' ends the method here without reaching the caller.
+                Try
+
+                    If from_name <> "" Then
+                        htmlMsg.From = New MailAddress(from_mail, from_name)
+                    Else
+                        htmlMsg.From = New MailAddress(from_mail)
+                    End If
+
+                    j = 0
+                    If to_mail_counter > 0 Then
+                        Do While j < to_mail_counter
+                            htmlMsg.To.Add(to_mail(j))
+                            j = j + 1
+                        Loop
+                    End If
+
+                    j = 0
+                    If cc_mail_counter > 0 Then
+                        Do While j < cc_mail_counter
+                            htmlMsg.CC.Add(cc_mail(j))
+                            j = j + 1
+                        Loop
+                    End If
+
+                    j = 0
+
+                    j = 0
+
+                    If bcc_mail_counter > 0 Then
+                        Do While j < bcc_mail_counter
+                            htmlMsg.Bcc.Add(bcc_mail(j))
+                            j = j + 1
+                        Loop
+                    End If
+
+                    j = 0
+
+                    j = 0
+
+                    htmlMsg.Subject = MailBetreff
+
+                    ' An empty or Nothing path means no attachment; otherwise the file is opened
+                    ' while the message is built.
+                    If Anhang <> "" Then htmlMsg.Attachments.Add(New System.Net.Mail.Attachment(Anhang))
+
+
+                    If html = 1 Then
+                        htmlMsg.IsBodyHtml = True
+                    Else
+                        htmlMsg.IsBodyHtml = False
+                    End If
+
+                    htmlMsg.Body = Mailbody
+
+                    smtpMsg.Send(htmlMsg)
+                Catch ex As Exception
+                End Try
+            Else
+            End If
+        Else
+        End If
+
+    End Sub
+
+    Private Function CheckMail(ByVal MailAdress As String) As Boolean
+
+        Dim MailAdressSplit() As String
+        MailAdressSplit = MailAdress.Split("@"c)
+        If MailAdressSplit.Length <> 2 Then
+            Return False
+        Else
+            If MailAdressSplit(0) = "" Or MailAdressSplit(1) = "" Then
+                Return False
+            Else
+                If MailAdressSplit(1).Split("."c).Length <> 2 And _
+                MailAdressSplit(1).Split("."c).Length <> 4 Then
+                    Return False
+                Else
+                    Return True
+                End If
+            End If
+        End If
+    End Function
+
+End Class

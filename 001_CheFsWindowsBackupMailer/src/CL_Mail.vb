@@ -6,26 +6,26 @@ Imports System.Net
 ''' </summary>
 Public Class CL_Mail
 
-    Private smtp_user As String
-    Private smtp_password As String
-    Private smtp_server As String
-    Private from_name As String
-    Private from_mail As String
+    Public smtp_user As String
+    Public smtp_password As String
+    Public smtp_server As String
+    Public from_name As String
+    Public from_mail As String
     ''' <summary>
     ''' A bound of 1000 gives 1001 slots, so a larger recipient count from the store makes the copy
     ''' loop throw.
     ''' </summary>
-    Private to_mail(1000) As String
+    Public to_mail(1000) As String
     Private cc_mail(1000) As String
     Private bcc_mail(1000) As String
     Private attach(1000) As String
-    Private to_mail_counter As Integer
+    Public to_mail_counter As Integer
     Private cc_mail_counter As Integer
     Private bcc_mail_counter As Integer
     Private attach_mail_counter As Integer
-    Private tls As Integer
-    Private ssl As Integer
-    Private port As Integer
+    Public tls As Integer
+    Public ssl As Integer
+    Public port As Integer
     Private html As Integer
 
     Sub SMTP_Daten_Einlesen()
@@ -156,7 +156,7 @@ Public Class CL_Mail
 
     End Sub
 
-    Private Function CheckMail(ByVal MailAdress As String) As Boolean
+    Public Function CheckMail(ByVal MailAdress As String) As Boolean
 
         Dim MailAdressSplit() As String
         MailAdressSplit = MailAdress.Split("@"c)

@@ -1,0 +1,134 @@
+' The manager's jobs, driven through its own forms as a user would.
+Public Class ManagerTests
+    Inherits Testbasis
+
+    <Fact>
+    Public Sub Hauptfenster_zeigt_rote_Knoepfe_bei_neuem_Speicher()
+        Using f As New EvviRio.Form1
+            f.Show()
+            Assert.Equal(0, Feld(Of DataGridView)(f, "dgv_data").Rows.Count)
+            For Each name In {"bt_smtp_server", "bt_recipient", "bt_mail_content", "bt_service"}
+                Assert.Equal(Color.LightSalmon, Feld(Of Button)(f, name).BackColor)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SMTP_Fenster_speichert_und_sendet_Testmail()
+        Using smtp As New Mailserver, f As New EvviRio.Form1
+            f.Show()
+            Dim gezeigt As String = Nothing
+            Bei_Dialog(Of EvviRio.SMTP_Server)(
+                Sub(s)
+                    gezeigt = Feld(Of TextBox)(s, "TXB_SMTPServer").Text & ":" & Feld(Of TextBox)(s, "TXB_Port").Text
+                    Eingeben(s, "TXB_SMTPServer", "127.0.0.1")
+                    Eingeben(s, "TXB_Port", CStr(smtp.Port))
+                    Eingeben(s, "TXB_FromMail", "backup@chef.local")
+                    Klick(s, "tb_save")
+                    Bei_Dialog(Of EvviRio.Testmail)(Sub(t)
+                                                        Eingeben(t, "tb_mail", "admin@chef.local")
+                                                        Klick(t, "bt_send")
+                                                    End Sub)
+                    Klick(s, "bt_send")
+                End Sub)
+            Klick(f, "bt_smtp_server")
+
+            Assert.Equal("smtp.server.com:25", gezeigt)
+            Assert.Contains("Data has been saved", Meldungen)
+            Assert.Equal(Color.LightGreen, Feld(Of Button)(f, "bt_smtp_server").BackColor)
+            Dim db As New EvviRio.CL_DB
+            db.SMTP_Daten_auslesen()
+            Assert.Equal({"127.0.0.1", "backup@chef.local"}, {db.smtp_server, db.from_mail})
+            Assert.Equal(smtp.Port, db.port)
+            Assert.Contains("Subject: Testmail sent successfully!", smtp.Mails())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Empfaenger_hinzufuegen_ablehnen_loeschen()
+        Using r As New EvviRio.Recipient
+            r.Show()
+            For Each adresse In {"eins@chef.local", "zwei@chef.local", "bad@"}
+                Eingeben(r, "TXB_Mail", adresse)
+                Klick(r, "BT_Add")
+            Next
+            Dim grid = Feld(Of DataGridView)(r, "DGV_Mail_Addresses")
+            Assert.Equal(2, grid.Rows.Count)
+            grid.CurrentCell = grid.Rows(0).Cells(0)
+            Klick(r, "BT_Delete")
+
+            Dim db As New EvviRio.CL_DB
+            db.To_Mails_auslesen()
+            Assert.Equal({"zwei@chef.local"}, db.to_mail)
+            Assert.Equal(1, grid.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Mailinhalt_speichert_und_sendet_Muster()
+        Using smtp As New Mailserver
+            SMTP_einstellen(smtp)
+            Dim m As New EvviRio.MailContent
+            m.Show()
+            Eingeben(m, "TB_Betreff_OK", "$status$ on $computername$")
+            Eingeben(m, "TB_Body_OK", "$startdate$ $starttime$ $enddate$ $endtime$ $detail$")
+            Eingeben(m, "TB_Betreff_Fehler", "Backup $status$")
+            Eingeben(m, "TB_Body_Fehler", "Failed: $detail$")
+            Klick(m, "bt_save")
+            m.Close()
+
+            m = New EvviRio.MailContent
+            m.Show()
+            Assert.Equal("$status$ on $computername$", Feld(Of TextBox)(m, "TB_Betreff_OK").Text)
+            Assert.Equal("Failed: $detail$", Feld(Of TextBox)(m, "TB_Body_Fehler").Text)
+            For Each knopf In {"BT_Test_Success", "BT_Test_Failed"}
+                Bei_Dialog(Of EvviRio.Testmail)(Sub(t)
+                                                    Eingeben(t, "tb_mail", "admin@chef.local")
+                                                    Klick(t, "bt_send")
+                                                End Sub)
+                Klick(m, knopf)
+            Next
+            Dim mails = smtp.Mails(2)
+            Assert.Contains("Subject: successful on " & Environment.MachineName, mails)
+            Assert.Contains("Subject: Backup failed", mails)
+            Assert.Contains("Failed: Backup failed, because of", mails)
+            Assert.DoesNotContain("$", mails)
+
+            Klick(m, "BT_Show_Parameters")
+            Dim zeilen = Feld(Of DataGridView)(Offen(Of EvviRio.Parameter)(), "DGV_Parameters").Rows.Cast(Of DataGridViewRow)()
+            Assert.Equal({"$status$", "$startdate$", "$enddate$", "$starttime$", "$endtime$", "$computername$", "$detail$"},
+                         zeilen.Select(Function(z) CStr(z.Cells(0).Value)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Dienstfenster_zeigt_gestoppt()
+        Using s As New EvviRio.ServiceControl
+            s.Show()
+            Assert.Equal("Service stopped", Feld(Of Label)(s, "LB_Status").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Testmail_weist_leere_und_falsche_Adresse_ab()
+        Using smtp As New Mailserver, t As New EvviRio.Testmail
+            t.smtp_server = "127.0.0.1"
+            t.smtp_user = ""
+            t.smtp_password = ""
+            t.from_name = ""
+            t.port = CStr(smtp.Port)
+            t.from_mail = "backup@chef.local"
+            t.Subject = "Hallo"
+            t.Body = "Hallo"
+            t.Show()
+            For Each adresse In {"", "admin@chef"}
+                Eingeben(t, "tb_mail", adresse)
+                Klick(t, "bt_send")
+            Next
+            Assert.Equal({"Please check the E-Mail address!", "Please check the E-Mail address!"}, Meldungen)
+            Eingeben(t, "tb_mail", "admin@chef.local")
+            Klick(t, "bt_send")
+            Assert.Contains("To: admin@chef.local", smtp.Mails())
+        End Using
+    End Sub
+End Class

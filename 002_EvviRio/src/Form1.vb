@@ -209,9 +209,9 @@ Public Class Form1
             ' Start, end and mail must parse as dates, or CDate throws.
             If Daten_2(pruefer + 1, 1) = "-" Or Daten_2(pruefer + 1, 3) = "-" Or Daten_2(pruefer + 1, 4) = "-" Then
             Else
-                ' The hidden ID column gets the start text. The visible Start column gets a Date,
-                ' so sorting on it is chronological.
-                dgv_data.Rows.Add(Daten_2(pruefer + 1, 1), CDate(Daten_2(pruefer + 1, 1)), Daten_2(pruefer + 1, 2), CDate(Daten_2(pruefer + 1, 3)), CDate(Daten_2(pruefer + 1, 4)), Daten_2(pruefer + 1, 5))
+                ' The hidden ID column gets the id of the run's last relevant event. The visible
+                ' Start column gets a Date, so sorting on it is chronological.
+                dgv_data.Rows.Add(Daten_2(pruefer + 1, 6), CDate(Daten_2(pruefer + 1, 1)), Daten_2(pruefer + 1, 2), CDate(Daten_2(pruefer + 1, 3)), CDate(Daten_2(pruefer + 1, 4)), Daten_2(pruefer + 1, 5))
 
             End If
 
@@ -311,83 +311,6 @@ Public Class Form1
 
     End Sub
 
-    Public Function BackuID_Pruefen_Relevant(ByVal BackupID As Integer) As Boolean
-
-        Dim Testergebnis As Boolean = False
-
-
-        Select Case BackupID
-            Case 4 'Full backup
-                Testergebnis = True
-            Case 5 'Verify volume(s)
-                Testergebnis = True
-            Case 8 'Restore file(s)
-                Testergebnis = True
-            Case 9 'Restore volume
-                Testergebnis = True
-            Case 17 'Daily backup
-                Testergebnis = True
-            Case 18 'Incremental backup
-                Testergebnis = True
-            Case 19 'Differential backup
-                Testergebnis = True
-            Case 20 'Eltern backup
-                Testergebnis = True
-            Case 21 'Grandparent backup
-                Testergebnis = True
-            Case 22 'Full server backup / bare metal recovery
-                Testergebnis = True
-            Case 49
-                Testergebnis = True
-            Case 50
-                Testergebnis = True
-            Case 52
-                Testergebnis = True
-            Case 100
-                Testergebnis = True
-            Case 517 'Daily backup(simulation mode)
-                Testergebnis = True
-            Case 518 'Incremental Backup(simulation Mode)
-                Testergebnis = True
-            Case 521 'Verify Volumes(simulation Mode)
-                Testergebnis = True
-            Case 527 'Full backup(simulation Mode)
-                Testergebnis = True
-            Case 528 'Full server backup(simulation Mode)
-                Testergebnis = True
-            Case 544 'Backup file(s) simulation mode)
-                Testergebnis = True
-            Case 545 'Restore file(s) (simulation mode)
-                Testergebnis = True
-            Case 546 'Restore volume (simulation mode)
-                Testergebnis = True
-            Case 561
-                Testergebnis = True
-            Case 564 'Restore Volume (complete) (simulation mode)
-                Testergebnis = True
-            Case 612 'Grandparents Backup (simulation mode)
-                Testergebnis = True
-            Case Else
-                Testergebnis = False
-
-        End Select
-
-
-        Return Testergebnis
-
-    End Function
-
-    Public Function Backup_Pruefen(BackupID As Integer) As Boolean
-
-        Dim Testergebnis As Boolean = False
-
-        If BackupID = 4 Then Testergebnis = True
-
-
-        Return Testergebnis
-
-    End Function
-
     Private Sub bt_close_Click(sender As Object, e As EventArgs) Handles bt_close.Click
 
         Me.Close()
@@ -404,6 +327,7 @@ Public Class Form1
         Deatils.tb_status.Text = dgv_data.Item(2, a).Value.ToString
         Deatils.tb_end.Text = dgv_data.Item(3, a).Value.ToString
         Deatils.tb_details.Text = dgv_data.Item(5, a).Value.ToString
+        Deatils.Update_ID = dgv_data.Item(0, a).Value
 
         Deatils.Show()
 

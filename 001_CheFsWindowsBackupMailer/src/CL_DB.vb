@@ -129,9 +129,95 @@ Public Class CL_DB
         Daten_counter = 0
     End Sub
 
+    ''' <summary>
+    ''' Stores one event of the log unless its id is stored already; True when it was new. Its mail
+    ''' time is its own time until a mail goes out.
+    ''' </summary>
+    Function Ereignis_Eintragen(ByVal ID As Integer, ByVal Quelle As String, ByVal Zeit As Date, ByVal Code As Long, ByVal Nachricht As String) As Boolean
+        Return Ausfuehren("INSERT OR IGNORE INTO ereignisse (id, source, zeit, event_code, message, mail, mail_zeit) VALUES (@p0, @p1, @p2, @p3, @p4, 0, @p2)",
+                          ID, Quelle, Zeit_Text(Zeit), CStr(Code), Nachricht) = 1
+    End Function
+
     Sub Mail_Send_Date_Update(ByVal ID As Integer, ByVal Zeit As Date)
         Ausfuehren("UPDATE ereignisse SET mail = 1, mail_zeit = @p1 WHERE id = @p0", ID, Zeit_Text(Zeit))
     End Sub
+
+    Public Shared Function BackuID_Pruefen_Relevant(ByVal BackupID As Integer) As Boolean
+
+        Dim Testergebnis As Boolean = False
+
+
+        Select Case BackupID
+            Case 4 'Full backup
+                Testergebnis = True
+            Case 5 'Verify volume(s)
+                Testergebnis = True
+            Case 8 'Restore file(s)
+                Testergebnis = True
+            Case 9 'Restore volume
+                Testergebnis = True
+            Case 17 'Daily backup
+                Testergebnis = True
+            Case 18 'Incremental backup
+                Testergebnis = True
+            Case 19 'Differential backup
+                Testergebnis = True
+            Case 20 'Eltern backup
+                Testergebnis = True
+            Case 21 'Grandparent backup
+                Testergebnis = True
+            Case 22 'Full server backup / bare metal recovery
+                Testergebnis = True
+            Case 49
+                Testergebnis = True
+            Case 50
+                Testergebnis = True
+            Case 52
+                Testergebnis = True
+            Case 100
+                Testergebnis = True
+            Case 517 'Daily backup(simulation mode)
+                Testergebnis = True
+            Case 518 'Incremental Backup(simulation Mode)
+                Testergebnis = True
+            Case 521 'Verify Volumes(simulation Mode)
+                Testergebnis = True
+            Case 527 'Full backup(simulation Mode)
+                Testergebnis = True
+            Case 528 'Full server backup(simulation Mode)
+                Testergebnis = True
+            Case 544 'Backup file(s) simulation mode)
+                Testergebnis = True
+            Case 545 'Restore file(s) (simulation mode)
+                Testergebnis = True
+            Case 546 'Restore volume (simulation mode)
+                Testergebnis = True
+            Case 561
+                Testergebnis = True
+            Case 564 'Restore Volume (complete) (simulation mode)
+                Testergebnis = True
+            Case 612 'Grandparents Backup (simulation mode)
+                Testergebnis = True
+            Case Else
+                Testergebnis = False
+
+        End Select
+
+
+        Return Testergebnis
+
+    End Function
+
+    Public Shared Function Backup_Pruefen(BackupID As Integer) As Boolean
+
+        Dim Testergebnis As Boolean = False
+
+        If BackupID = 4 Then Testergebnis = True
+
+
+        Return Testergebnis
+
+    End Function
 
     Private Shared Function Zeit_Text(ByVal Zeit As Date) As String
         Return Zeit.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
@@ -154,10 +240,10 @@ Public Class CL_DB
         Return cmd
     End Function
 
-    Private Sub Ausfuehren(ByVal SQL As String, ByVal ParamArray Werte() As Object)
+    Private Function Ausfuehren(ByVal SQL As String, ByVal ParamArray Werte() As Object) As Integer
         Using con = Verbinden()
-            Befehl(con, SQL, Werte).ExecuteNonQuery()
+            Return Befehl(con, SQL, Werte).ExecuteNonQuery()
         End Using
-    End Sub
+    End Function
 
 End Class

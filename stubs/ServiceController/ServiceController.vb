@@ -1,7 +1,8 @@
 ' Stand-in for Windows' service control manager, which this machine lacks: just the members of
 ' System.ServiceProcess.ServiceController that the manager calls. A service counts as installed
 ' when the folder Ordner holds a file named after it whose only line is the path of its exe;
-' Start runs that exe under mono-service, which keeps the process id in <name>.pid beside it.
+' Start runs that exe under mono-service, which keeps the process id in <name>.pid beside it and
+' passes on this process's environment (MONO_EVENTLOG_TYPE among it).
 Namespace System.ServiceProcess
 
     Public Enum ServiceControllerStatus
@@ -39,21 +40,29 @@ Namespace System.ServiceProcess
 
         Public Sub Start()
             Dim exe = File.ReadAllText(Eintrag()).Trim()
-            Dim p = Process.Start("mono-service", String.Format("-l:""{0}"" -d:""{1}"" -n:""{2}"" ""{3}""",
-                                                         Pid_Datei(), Path.GetDirectoryName(exe), ServiceName, exe))
-            p.WaitForExit()
+            ' mono-service runs the exe's first service whatever its ServiceName; -m names it in syslog.
+            Ausfuehren("mono-service", String.Format("-l:{0} -m:{1} -d:{2} {3}", Pid_Datei(), ServiceName, Path.GetDirectoryName(exe), exe))
+            Warten_auf(ServiceControllerStatus.Running)
         End Sub
 
-        ' mono-service runs OnStop on SIGTERM; like the real manager's Stop, this returns once the
-        ' service has ended (or after ten seconds).
+        ' mono-service runs OnStop on SIGTERM. Start and Stop return once the service runs or has
+        ' ended (or after ten seconds), so the status read next is the new one.
         Public Sub [Stop]()
             Dim pid = Prozess_ID()
             If pid <= 0 Then Return
-            Process.Start("kill", "-TERM " & pid).WaitForExit()
+            Ausfuehren("kill", "-TERM " & pid)
+            Warten_auf(ServiceControllerStatus.Stopped)
+        End Sub
+
+        Private Sub Warten_auf(ByVal ziel As ServiceControllerStatus)
             For i = 1 To 100
-                If Status = ServiceControllerStatus.Stopped Then Return
+                If Status = ziel Then Return
                 Threading.Thread.Sleep(100)
             Next
+        End Sub
+
+        Private Shared Sub Ausfuehren(ByVal programm As String, ByVal argumente As String)
+            Process.Start(New ProcessStartInfo(programm, argumente) With {.UseShellExecute = False}).WaitForExit()
         End Sub
 
         Private Function Eintrag() As String

@@ -1,5 +1,5 @@
-' Helpers the tests share: a fresh store and service folder per test, a local SMTP server, and
-' driving the dialogs that the forms open modally.
+' Helpers the tests share: a fresh store, event log and service folder per test, a local SMTP
+' server, and driving the dialogs that the forms open modally.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public MustInherit Class Testbasis
@@ -12,6 +12,8 @@ Public MustInherit Class Testbasis
     Protected Sub New()
         Directory.CreateDirectory(Ordner)
         EvviRio.CL_DB.Pfad = Path.Combine(Ordner, "store.db")
+        CheFsWindowsBackupMailer.CL_DB.Pfad = EvviRio.CL_DB.Pfad
+        Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & Path.Combine(Ordner, "eventlog"))
         System.ServiceProcess.ServiceController.Ordner = Ordner
         ' Every message box is closed as soon as it shows; its text goes into Meldungen.
         AddHandler Meldungsuhr.Tick, Sub()
@@ -31,6 +33,12 @@ Public MustInherit Class Testbasis
         db.port = server.Port
         db.from_mail = "backup@chef.local"
         db.SMTP_Daten_update()
+    End Sub
+
+    ' Writes one event into the backup log through the Windows Backup stand-in.
+    Protected Shared Sub Ereignis_schreiben(ByVal code As Integer, ByVal nachricht As String)
+        Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BackupEreignis.exe")
+        Process.Start(New ProcessStartInfo("mono", String.Format("{0} {1} ""{2}""", exe, code, nachricht)) With {.UseShellExecute = False}).WaitForExit()
     End Sub
 
     ' Runs aktion on the next form of type T that opens (inside its modal loop), then closes it.
@@ -67,6 +75,7 @@ Public MustInherit Class Testbasis
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
         Next
+        Directory.Delete(Ordner, True)
     End Sub
 End Class
 

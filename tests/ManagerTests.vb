@@ -14,6 +14,64 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
+    Public Sub Hauptfenster_listet_Laeufe_neueste_zuerst()
+        Laeufe_speichern()
+        Dim db As New EvviRio.CL_DB
+        db.Mail_Send_Date_Update(2, #2026-01-01 21:01:00#)
+        Using f As New EvviRio.Form1
+            f.Show()
+            Dim grid = Feld(Of DataGridView)(f, "dgv_data")
+            Assert.Equal(2, grid.Rows.Count)
+            Dim zeilen = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(z) String.Join("|", z.Cells.Cast(Of DataGridViewCell)().Take(5).Select(Function(c) Convert.ToString(c.Value))))
+            Assert.Equal({String.Join("|", "4", #2026-01-02 20:00:00#, "Backup failed", #2026-01-02 20:30:00#, #2026-01-02 20:00:00#),
+                          String.Join("|", "2", #2026-01-01 20:00:00#, "Backup Successful", #2026-01-01 21:00:00#, #2026-01-01 21:01:00#)}, zeilen.ToArray())
+            Assert.Equal(Color.LightSalmon, grid.Rows(0).Cells(2).Style.BackColor)
+            Assert.Equal(Color.Empty, grid.Rows(1).Cells(2).Style.BackColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Details_Testmail_zeichnet_Mailzeit_am_Lauf_auf()
+        Laeufe_speichern()
+        Using smtp As New Mailserver, f As New EvviRio.Form1
+            SMTP_einstellen(smtp)
+            Dim db As New EvviRio.CL_DB
+            db.Mail_Content_auslesen()
+            db.Betreff_Fehler = "Backup $status$ from $startdate$ $starttime$"
+            db.Body_Fehler = "Ended $enddate$ $endtime$: $detail$"
+            db.Mail_Content_update()
+            f.Show()
+            Dim grid = Feld(Of DataGridView)(f, "dgv_data")
+            grid.CurrentCell = grid.Rows(0).Cells(1)
+            GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
+                grid, {New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
+            Bei_Dialog(Of EvviRio.Testmail)(Sub(t)
+                                                Eingeben(t, "tb_mail", "admin@chef.local")
+                                                Klick(t, "bt_send")
+                                            End Sub)
+            Klick(Offen(Of EvviRio.Deatils)(), "bt_testmail")
+
+            Dim ende = #2026-01-02 20:30:00#
+            Dim mails = smtp.Mails()
+            Assert.Contains("Subject: Backup failed from " & #2026-01-02#.ToShortDateString & " " & #2026-01-02 20:00:00#.ToLongTimeString, mails)
+            Assert.Contains("Ended " & ende.ToShortDateString & " " & ende.ToLongTimeString & ": Backup failed.", mails)
+            db.Daten_laden()
+            Assert.Equal("1", db.Daten(3, 5))
+            Assert.InRange(CDate(db.Daten(3, 6)), Date.Now.AddMinutes(-1), Date.Now)
+        End Using
+    End Sub
+
+    ' Two finished runs, the second failed, and a third that has only started.
+    Private Shared Sub Laeufe_speichern()
+        Dim db As New EvviRio.CL_DB
+        db.Ereignis_Eintragen(1, "Microsoft-Windows-Backup", #2026-01-01 20:00:00#, 1, "Started.")
+        db.Ereignis_Eintragen(2, "Microsoft-Windows-Backup", #2026-01-01 21:00:00#, 4, "Backup done.")
+        db.Ereignis_Eintragen(3, "Microsoft-Windows-Backup", #2026-01-02 20:00:00#, 1, "Started.")
+        db.Ereignis_Eintragen(4, "Microsoft-Windows-Backup", #2026-01-02 20:30:00#, 49, "Backup failed.")
+        db.Ereignis_Eintragen(5, "Microsoft-Windows-Backup", #2026-01-03 20:00:00#, 1, "Started.")
+    End Sub
+
+    <Fact>
     Public Sub SMTP_Fenster_speichert_und_sendet_Testmail()
         Using smtp As New Mailserver, f As New EvviRio.Form1
             f.Show()
@@ -102,11 +160,32 @@ Public Class ManagerTests
     End Sub
 
     <Fact>
-    Public Sub Dienstfenster_zeigt_gestoppt()
-        Using s As New EvviRio.ServiceControl
-            s.Show()
-            Assert.Equal("Service stopped", Feld(Of Label)(s, "LB_Status").Text)
-        End Using
+    Public Sub Dienstfenster_startet_stoppt_und_startet_neu()
+        File.WriteAllText(Path.Combine(Ordner, "Chef-BackupNotification"), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CheFsWindowsBackupMailer.exe"))
+        Dim pid = Function() File.ReadAllText(Path.Combine(Ordner, "Chef-BackupNotification.pid"))
+        Try
+            Using s As New EvviRio.ServiceControl
+                s.Show()
+                Dim status = Feld(Of Label)(s, "LB_Status")
+                Assert.Equal("Service stopped", status.Text)
+                Klick(s, "BT_StartService")
+                Assert.Equal("Service is running", status.Text)
+                Using f As New EvviRio.Form1
+                    f.Show()
+                    Assert.Equal(Color.LightGreen, Feld(Of Button)(f, "bt_service").BackColor)
+                End Using
+                Klick(s, "BT_StopService")
+                Assert.Equal("Service stopped", status.Text)
+                Klick(s, "BT_RestartService")
+                Assert.Equal("Service is running", status.Text)
+                Dim vorher = pid()
+                Klick(s, "BT_RestartService")
+                Assert.Equal("Service is running", status.Text)
+                Assert.NotEqual(vorher, pid())
+            End Using
+        Finally
+            Call New System.ServiceProcess.ServiceController("Chef-BackupNotification").Stop()
+        End Try
     End Sub
 
     <Fact>

@@ -223,11 +223,18 @@ Public Class CL_DB
         Return Zeit.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
     End Function
 
+    ' The schema is created once per path and process, not on every connection.
+    Private Shared Angelegt As String
+
     Private Function Verbinden() As SqliteConnection
-        Directory.CreateDirectory(Path.GetDirectoryName(Pfad))
+        Dim neu As Boolean = Pfad <> Angelegt
+        If neu Then Directory.CreateDirectory(Path.GetDirectoryName(Pfad))
         Dim con As New SqliteConnection("Data Source=" & Pfad)
         con.Open()
-        Befehl(con, Schema).ExecuteNonQuery()
+        If neu Then
+            Befehl(con, Schema).ExecuteNonQuery()
+            Angelegt = Pfad
+        End If
         Return con
     End Function
 

@@ -16,9 +16,8 @@ Public Class CL_Ereignisanzeige
         Dim db As New CL_DB
         Using log As New EventLog(Logname)
             For Each e As EventLogEntry In log.Entries
-                If db.Ereignis_Eintragen(e.Index, e.Source, e.TimeGenerated, e.InstanceId, e.Message) And Mail_senden Then
-                    If CL_DB.BackuID_Pruefen_Relevant(e.InstanceId) Then Mail_versenden(db, e)
-                End If
+                If db.Ereignis_Eintragen(e.Index, e.Source, e.TimeGenerated, e.InstanceId, e.Message) AndAlso Mail_senden AndAlso
+                   CL_DB.BackuID_Pruefen_Relevant(e.InstanceId) Then Mail_versenden(db, e)
             Next
         End Using
 

@@ -76,6 +76,11 @@ Public Class DienstTests
             Ereignis_schreiben(5, "Verify failed.")
             ereignis.Ereignisse_auslesen(True)
             Assert.DoesNotContain("END MESSAGE", smtp.Mails())
+            ' A mail that did not go out is not recorded as sent.
+            Assert.False(ereignis.Mail_was_send)
+            Dim db As New EvviRio.CL_DB
+            db.Daten_laden()
+            Assert.Equal("0", db.Daten(1, 5))
         End Using
     End Sub
 

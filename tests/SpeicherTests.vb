@@ -47,7 +47,7 @@ Public Class SpeicherTests
         Dim m As New EvviRio.CL_Mail
         Assert.True(m.CheckMail("a@chef.local"))
         Assert.True(m.CheckMail("a@mail.eu.chef.local"))
-        Assert.False(m.CheckMail("a@mail.chef.local"))
+        Assert.True(m.CheckMail("a@mail.chef.local"))
         Assert.False(m.CheckMail("a@chef"))
         Assert.False(m.CheckMail("@chef.local"))
         Assert.False(m.CheckMail("a@"))

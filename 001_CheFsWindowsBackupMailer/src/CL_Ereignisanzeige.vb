@@ -36,10 +36,11 @@ Public Class CL_Ereignisanzeige
 
         Dim mail As New CL_Mail
         mail.SMTP_Daten_Einlesen()
-        mail.SMTP_Mail_Send(betreff, body, "")
-
-        db.Mail_Send_Date_Update(e.Index, Now)
-        Mail_was_send = True
+        ' The run's mail time is recorded only when the mail went out.
+        If mail.SMTP_Mail_Send(betreff, body, "") Then
+            db.Mail_Send_Date_Update(e.Index, Now)
+            Mail_was_send = True
+        End If
 
     End Sub
 

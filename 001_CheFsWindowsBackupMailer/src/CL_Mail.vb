@@ -52,7 +52,8 @@ Public Class CL_Mail
 
     End Sub
 
-    Sub SMTP_Mail_Send(ByVal MailBetreff As String, ByVal Mailbody As String, ByVal Anhang As String)
+    ' True only when the server took the mail.
+    Function SMTP_Mail_Send(ByVal MailBetreff As String, ByVal Mailbody As String, ByVal Anhang As String) As Boolean
 
         Dim htmlMsg As New MailMessage()
 
@@ -87,11 +88,11 @@ Public Class CL_Mail
             smtpMsg.UseDefaultCredentials = False
             smtpMsg.Credentials = BasicAuthenticationInfo
 
-            ' An invalid sender address skips sending without raising an error.
+            ' An invalid sender address skips sending and returns False.
             If CheckMail(from_mail) = True Then
 
                 ' Any exception while building or sending, including an unreadable attachment,
-                ' ends the method here without reaching the caller.
+                ' ends the method here with False.
                 Try
 
                     If from_name <> "" Then
@@ -147,14 +148,18 @@ Public Class CL_Mail
                     htmlMsg.Body = Mailbody
 
                     smtpMsg.Send(htmlMsg)
+                    Return True
                 Catch ex As Exception
+                Finally
+                    htmlMsg.Dispose()
                 End Try
             Else
             End If
         Else
         End If
+        Return False
 
-    End Sub
+    End Function
 
     Public Function CheckMail(ByVal MailAdress As String) As Boolean
 
@@ -166,8 +171,7 @@ Public Class CL_Mail
             If MailAdressSplit(0) = "" Or MailAdressSplit(1) = "" Then
                 Return False
             Else
-                If MailAdressSplit(1).Split("."c).Length <> 2 And _
-                MailAdressSplit(1).Split("."c).Length <> 4 Then
+                If MailAdressSplit(1).Split("."c).Length < 2 Then
                     Return False
                 Else
                     Return True

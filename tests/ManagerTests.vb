@@ -42,9 +42,14 @@ Public Class ManagerTests
             db.Mail_Content_update()
             f.Show()
             Dim grid = Feld(Of DataGridView)(f, "dgv_data")
-            grid.CurrentCell = grid.Rows(0).Cells(1)
-            GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
-                grid, {New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
+            ' The double-clicked row counts, not the current one; a header opens nothing. Windows
+            ' raises a header's double-click with row -1 (Mono raises none), so the handler gets it.
+            grid.CurrentCell = grid.Rows(1).Cells(1)
+            Dim privat = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            Dim doppelklick = Function(zeile As Integer) New DataGridViewCellMouseEventArgs(1, zeile, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+            GetType(EvviRio.Form1).GetMethod("dgv_data_CellMouseDoubleClick", privat).Invoke(f, {grid, doppelklick(-1)})
+            Assert.Empty(Application.OpenForms.OfType(Of EvviRio.Deatils)())
+            GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", privat).Invoke(grid, {doppelklick(0)})
             Bei_Dialog(Of EvviRio.Testmail)(Sub(t)
                                                 Eingeben(t, "tb_mail", "admin@chef.local")
                                                 Klick(t, "bt_send")
@@ -190,7 +195,12 @@ Public Class ManagerTests
 
     <Fact>
     Public Sub Testmail_weist_leere_und_falsche_Adresse_ab()
+        Dim db As New EvviRio.CL_DB
+        db.Ereignis_Eintragen(1, "Microsoft-Windows-Backup", #2026-01-01 20:00:00#, 4, "Backup done.")
         Using smtp As New Mailserver, t As New EvviRio.Testmail
+            ' A refused address records no mail time on the run.
+            t.db_update = 5
+            t.Update_ID = 1
             t.smtp_server = "127.0.0.1"
             t.smtp_user = ""
             t.smtp_password = ""
@@ -205,6 +215,8 @@ Public Class ManagerTests
                 Klick(t, "bt_send")
             Next
             Assert.Equal({"Please check the E-Mail address!", "Please check the E-Mail address!"}, Meldungen)
+            db.Daten_laden()
+            Assert.Equal("0", db.Daten(0, 5))
             Eingeben(t, "tb_mail", "admin@chef.local")
             Klick(t, "bt_send")
             Assert.Contains("To: admin@chef.local", smtp.Mails())

@@ -17,7 +17,7 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Button_Status_auslesen()
         ' The timer only refreshes the service button. The other buttons are re-read on load and
-        ' after the SMTP dialog.
+        ' after the SMTP and Recipient dialogs.
         If T.Enabled = False Then
             T.Enabled = True
         End If
@@ -298,7 +298,9 @@ Public Class Form1
                 End If
             End If
 
+            sc.Dispose()
         Next
+        cServiceController1.Dispose()
 
         Return Testergebnis
 
@@ -319,9 +321,10 @@ Public Class Form1
 
     Private Sub dgv_data_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgv_data.CellMouseDoubleClick
 
-        ' This uses the current row rather than the clicked cell's row index. Column 5 is the
+        ' This uses the clicked cell's row; a header (row -1) opens nothing. Column 5 is the
         ' hidden Message column.
-        Dim a As Integer = dgv_data.CurrentRow.Index
+        If e.RowIndex < 0 Then Exit Sub
+        Dim a As Integer = e.RowIndex
 
         Deatils.tb_start.Text = dgv_data.Item(1, a).Value.ToString
         Deatils.tb_status.Text = dgv_data.Item(2, a).Value.ToString
@@ -368,9 +371,8 @@ Public Class Form1
 
 
     Private Sub bt_recipient_Click(sender As Object, e As EventArgs) Handles bt_recipient.Click
-        ' Show returns at once, so the next line re-reads status before anything is changed in
-        ' that form.
-        Recipient.Show()
+        ' ShowDialog blocks, so the status refresh after it sees the added or removed recipients.
+        Recipient.ShowDialog()
         Button_Status_auslesen()
 
     End Sub

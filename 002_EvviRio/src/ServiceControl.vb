@@ -69,7 +69,7 @@ Public Class ServiceControl
         If Dienst_pruefen(Dienstname) And Dienst_existiert(Dienstname) = True Then
             sc.Stop()
             Status_ausgabe()
-            Thread.Sleep(1000)
+            sc.WaitForStatus(ServiceControllerStatus.Stopped)
             sc.Start()
 
         ElseIf Dienst_existiert(Dienstname) = True Then

@@ -21,6 +21,7 @@ Public Class Testmail
 
         Dim cl_m = New CL_Mail
         Dim cl_d = New CL_DB
+        Dim gesendet As Boolean = False
         If tb_mail.Text <> "" Then
             If cl_m.CheckMail(tb_mail.Text) = True Then
 
@@ -41,15 +42,15 @@ Public Class Testmail
                 cl_m.port = CInt(port)
                 cl_m.ssl = ssl
                 cl_m.tls = tls
-                cl_m.SMTP_Mail_Send(Subject, Body, "")
+                gesendet = cl_m.SMTP_Mail_Send(Subject, Body, "")
             Else
                 MsgBox("Please check the E-Mail address!")
             End If
         Else
             MsgBox("Please check the E-Mail address!")
         End If
-        ' Only db_update = 5 records the send date, stamped with Update_ID.
-        If db_update = 5 Then
+        ' Only with db_update = 5 and a mail that went out is the send date stamped on Update_ID.
+        If db_update = 5 And gesendet Then
             cl_d.Mail_Send_Date_Update(Update_ID, Date.Now)
 
         End If

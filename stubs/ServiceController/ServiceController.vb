@@ -11,6 +11,7 @@ Namespace System.ServiceProcess
     End Enum
 
     Public Class ServiceController
+        Inherits ComponentModel.Component
 
         Public Shared Ordner As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "services")
 
@@ -42,19 +43,20 @@ Namespace System.ServiceProcess
             Dim exe = File.ReadAllText(Eintrag()).Trim()
             ' mono-service runs the exe's first service whatever its ServiceName; -m names it in syslog.
             Ausfuehren("mono-service", String.Format("-l:{0} -m:{1} -d:{2} {3}", Pid_Datei(), ServiceName, Path.GetDirectoryName(exe), exe))
-            Warten_auf(ServiceControllerStatus.Running)
+            WaitForStatus(ServiceControllerStatus.Running)
         End Sub
 
         ' mono-service runs OnStop on SIGTERM. Start and Stop return once the service runs or has
-        ' ended (or after ten seconds), so the status read next is the new one.
+        ' ended (or after ten seconds, where Windows' WaitForStatus waits on), so the status read
+        ' next is the new one.
         Public Sub [Stop]()
             Dim pid = Prozess_ID()
             If pid <= 0 Then Return
             Ausfuehren("kill", "-TERM " & pid)
-            Warten_auf(ServiceControllerStatus.Stopped)
+            WaitForStatus(ServiceControllerStatus.Stopped)
         End Sub
 
-        Private Sub Warten_auf(ByVal ziel As ServiceControllerStatus)
+        Public Sub WaitForStatus(ByVal ziel As ServiceControllerStatus)
             For i = 1 To 100
                 If Status = ziel Then Return
                 Threading.Thread.Sleep(100)

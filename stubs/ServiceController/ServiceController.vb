@@ -80,7 +80,11 @@ Namespace System.ServiceProcess
         Private Function Prozess_ID() As Integer
             Dim datei = Pid_Datei()
             Dim pid As Integer = 0
-            If File.Exists(datei) Then Integer.TryParse(File.ReadAllText(datei).Trim(), pid)
+            ' mono-service removes the file when the service ends, also between a check and the read.
+            Try
+                Integer.TryParse(File.ReadAllText(datei).Trim(), pid)
+            Catch ex As IOException
+            End Try
             Return pid
         End Function
 

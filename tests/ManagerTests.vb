@@ -87,7 +87,7 @@ Public Class ManagerTests
                     Eingeben(s, "TXB_SMTPServer", "127.0.0.1")
                     Eingeben(s, "TXB_Port", CStr(smtp.Port))
                     Eingeben(s, "TXB_FromMail", "backup@chef.local")
-                    Klick(s, "tb_save")
+                    Klick(s, "bt_save")
                     Bei_Dialog(Of EvviRio.Testmail)(Sub(t)
                                                         Eingeben(t, "tb_mail", "admin@chef.local")
                                                         Klick(t, "bt_send")

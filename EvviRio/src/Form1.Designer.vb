@@ -39,7 +39,7 @@ Partial Class Form1
         Me.End_time = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Mail = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Message = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.T = New System.Windows.Forms.Timer(Me.components)
+        Me.tmr_service = New System.Windows.Forms.Timer(Me.components)
         CType(Me.dgv_data, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -193,7 +193,7 @@ Partial Class Form1
     Friend WithEvents bt_service As Button
     Friend WithEvents bt_close As Button
     Friend WithEvents dgv_data As DataGridView
-    Friend WithEvents T As Timer
+    Friend WithEvents tmr_service As Timer
     Friend WithEvents ID As DataGridViewTextBoxColumn
     Friend WithEvents Start As DataGridViewTextBoxColumn
     Friend WithEvents Status As DataGridViewTextBoxColumn

@@ -18,8 +18,8 @@ Public Class Form1
         Button_Status_auslesen()
         ' The timer only refreshes the service button. The other buttons are re-read on load and
         ' after the SMTP and Recipient dialogs.
-        If T.Enabled = False Then
-            T.Enabled = True
+        If tmr_service.Enabled = False Then
+            tmr_service.Enabled = True
         End If
         Sortierung_Start = 1
         Sortierung_End = 2
@@ -307,7 +307,7 @@ Public Class Form1
 
     End Function
 
-    Private Sub T_Tick(sender As Object, e As EventArgs) Handles T.Tick
+    Private Sub tmr_service_Tick(sender As Object, e As EventArgs) Handles tmr_service.Tick
 
         SC_Button_Pruefen()
 

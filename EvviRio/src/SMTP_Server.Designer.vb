@@ -33,7 +33,7 @@ Partial Class SMTP_Server
         Me.CB_SSL = New System.Windows.Forms.CheckBox()
         Me.CB_TLS = New System.Windows.Forms.ComboBox()
         Me.bt_send = New System.Windows.Forms.Button()
-        Me.tb_save = New System.Windows.Forms.Button()
+        Me.bt_save = New System.Windows.Forms.Button()
         Me.bt_close = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
@@ -129,14 +129,14 @@ Partial Class SMTP_Server
         Me.bt_send.Text = "Send Test Mail"
         Me.bt_send.UseVisualStyleBackColor = True
         '
-        'tb_save
+        'bt_save
         '
-        Me.tb_save.Location = New System.Drawing.Point(96, 347)
-        Me.tb_save.Name = "tb_save"
-        Me.tb_save.Size = New System.Drawing.Size(95, 35)
-        Me.tb_save.TabIndex = 12
-        Me.tb_save.Text = "Save"
-        Me.tb_save.UseVisualStyleBackColor = True
+        Me.bt_save.Location = New System.Drawing.Point(96, 347)
+        Me.bt_save.Name = "bt_save"
+        Me.bt_save.Size = New System.Drawing.Size(95, 35)
+        Me.bt_save.TabIndex = 12
+        Me.bt_save.Text = "Save"
+        Me.bt_save.UseVisualStyleBackColor = True
         '
         'bt_close
         '
@@ -231,7 +231,7 @@ Partial Class SMTP_Server
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.bt_close)
-        Me.Controls.Add(Me.tb_save)
+        Me.Controls.Add(Me.bt_save)
         Me.Controls.Add(Me.bt_send)
         Me.Controls.Add(Me.CB_TLS)
         Me.Controls.Add(Me.CB_SSL)
@@ -262,7 +262,7 @@ Partial Class SMTP_Server
     Friend WithEvents CB_SSL As CheckBox
     Friend WithEvents CB_TLS As ComboBox
     Friend WithEvents bt_send As Button
-    Friend WithEvents tb_save As Button
+    Friend WithEvents bt_save As Button
     Friend WithEvents bt_close As Button
     Friend WithEvents Label2 As Label
     Friend WithEvents Label3 As Label

@@ -35,7 +35,7 @@ Public Class SMTP_Server
         test_mail.ShowDialog()
     End Sub
 
-    Private Sub tb_save_Click(sender As Object, e As EventArgs) Handles tb_save.Click
+    Private Sub tb_save_Click(sender As Object, e As EventArgs) Handles bt_save.Click
 
         Dim SMTP As New CL_DB
         ' SelectedIndex is -1 when no entry is picked, and 0 to 2 follow the order of CB_TLS

@@ -48,13 +48,13 @@ Public Class ManagerTests
             Dim privat = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
             Dim doppelklick = Function(zeile As Integer) New DataGridViewCellMouseEventArgs(1, zeile, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
             GetType(EvviRio.Form1).GetMethod("dgv_data_CellMouseDoubleClick", privat).Invoke(f, {grid, doppelklick(-1)})
-            Assert.Empty(Application.OpenForms.OfType(Of EvviRio.Deatils)())
+            Assert.Empty(Application.OpenForms.OfType(Of EvviRio.Details)())
             GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", privat).Invoke(grid, {doppelklick(0)})
             Bei_Dialog(Of EvviRio.Testmail)(Sub(t)
                                                 Eingeben(t, "tb_mail", "admin@chef.local")
                                                 Klick(t, "bt_send")
                                             End Sub)
-            Klick(Offen(Of EvviRio.Deatils)(), "bt_testmail")
+            Klick(Offen(Of EvviRio.Details)(), "bt_testmail")
 
             Dim ende = #2026-01-02 20:30:00#
             Dim mails = smtp.Mails()

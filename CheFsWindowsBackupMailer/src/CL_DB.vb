@@ -142,7 +142,7 @@ Public Class CL_DB
         Ausfuehren("UPDATE ereignisse SET mail = 1, mail_zeit = @p1 WHERE id = @p0", ID, Zeit_Text(Zeit))
     End Sub
 
-    Public Shared Function BackuID_Pruefen_Relevant(ByVal BackupID As Integer) As Boolean
+    Public Shared Function BackupID_Pruefen_Relevant(ByVal BackupID As Integer) As Boolean
 
         Dim Testergebnis As Boolean = False
 

@@ -17,7 +17,7 @@ Public Class CL_Ereignisanzeige
         Using log As New EventLog(Logname)
             For Each e As EventLogEntry In log.Entries
                 If db.Ereignis_Eintragen(e.Index, e.Source, e.TimeGenerated, e.InstanceId, e.Message) AndAlso Mail_senden AndAlso
-                   CL_DB.BackuID_Pruefen_Relevant(e.InstanceId) Then Mail_versenden(db, e)
+                   CL_DB.BackupID_Pruefen_Relevant(e.InstanceId) Then Mail_versenden(db, e)
             Next
         End Using
 

@@ -67,7 +67,7 @@ Public Class CL_Mail
 
         htmlMsg.IsBodyHtml = False
 
-        Dim smtpMsg As New System.Net.Mail.SmtpClient()
+        Dim smtpClient As New System.Net.Mail.SmtpClient()
 
         ' SecurityProtocol is process-wide, so this choice applies to every other connection in
         ' the service; a tls value outside 0 to 2 leaves it unchanged.
@@ -75,18 +75,18 @@ Public Class CL_Mail
             If tls = 0 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
             If tls = 1 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls11
             If tls = 2 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
-            smtpMsg.EnableSsl = True
+            smtpClient.EnableSsl = True
         Else
-            smtpMsg.EnableSsl = False
+            smtpClient.EnableSsl = False
         End If
 
         If IsNumeric(port) = True Then
 
-            smtpMsg.Host = smtp_server
-            smtpMsg.Port = port
+            smtpClient.Host = smtp_server
+            smtpClient.Port = port
 
-            smtpMsg.UseDefaultCredentials = False
-            smtpMsg.Credentials = BasicAuthenticationInfo
+            smtpClient.UseDefaultCredentials = False
+            smtpClient.Credentials = BasicAuthenticationInfo
 
             ' An invalid sender address skips sending and returns False.
             If CheckMail(from_mail) = True Then
@@ -147,7 +147,7 @@ Public Class CL_Mail
 
                     htmlMsg.Body = Mailbody
 
-                    smtpMsg.Send(htmlMsg)
+                    smtpClient.Send(htmlMsg)
                     Return True
                 Catch ex As Exception
                 Finally

@@ -16,7 +16,7 @@ Public Class ProjectInstaller
 
     End Sub
 
-    Private Sub ServiceInstaller1_AfterInstall(ByVal sender As System.Object, ByVal e As System.Configuration.Install.InstallEventArgs) Handles ChefBN.AfterInstall
+    Private Sub ChefBN_AfterInstall(ByVal sender As System.Object, ByVal e As System.Configuration.Install.InstallEventArgs) Handles ChefBN.AfterInstall
 
     End Sub
 

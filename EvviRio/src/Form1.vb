@@ -6,7 +6,7 @@ Public Class Form1
 
     Dim status_smtp_server As Boolean = False
     Dim status_sc As Boolean = False
-    Dim status_receints As Boolean = False
+    Dim status_recipients As Boolean = False
     Dim status_mc As Boolean = False
 
     Public test As String
@@ -88,7 +88,7 @@ Public Class Form1
 
             ' The code text is converted to Integer implicitly, so a non-numeric code throws
             ' InvalidCastException.
-            If BackuID_Pruefen_Relevant(DB.Daten(i, 3)) = True Then
+            If BackupID_Pruefen_Relevant(DB.Daten(i, 3)) = True Then
                 Daten(z, 5) = DB.Daten(i, 4)
                 Daten(z, 6) = DB.Daten(i, 0)
                 Daten(z, 3) = DB.Daten(i, 2)
@@ -326,13 +326,13 @@ Public Class Form1
         If e.RowIndex < 0 Then Exit Sub
         Dim a As Integer = e.RowIndex
 
-        Deatils.tb_start.Text = dgv_data.Item(1, a).Value.ToString
-        Deatils.tb_status.Text = dgv_data.Item(2, a).Value.ToString
-        Deatils.tb_end.Text = dgv_data.Item(3, a).Value.ToString
-        Deatils.tb_details.Text = dgv_data.Item(5, a).Value.ToString
-        Deatils.Update_ID = dgv_data.Item(0, a).Value
+        Details.tb_start.Text = dgv_data.Item(1, a).Value.ToString
+        Details.tb_status.Text = dgv_data.Item(2, a).Value.ToString
+        Details.tb_end.Text = dgv_data.Item(3, a).Value.ToString
+        Details.tb_details.Text = dgv_data.Item(5, a).Value.ToString
+        Details.Update_ID = dgv_data.Item(0, a).Value
 
-        Deatils.Show()
+        Details.Show()
 
 
     End Sub

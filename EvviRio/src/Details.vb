@@ -1,4 +1,4 @@
-Public Class Deatils
+Public Class Details
     Public Update_ID As Integer
     Private Sub bt_close_Click(sender As Object, e As EventArgs) Handles bt_close.Click
         Me.Close()

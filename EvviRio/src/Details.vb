@@ -7,22 +7,22 @@ Public Class Details
     Private Sub bt_testmail_Click(sender As Object, e As EventArgs) Handles bt_testmail.Click
 
         Dim test As New Testmail
-        Dim CL_DB As New CL_DB
+        Dim DB As New CL_DB
 
         Dim betreff As String = ""
         Dim body As String = ""
         ' Only this exact text picks the success templates; any other status, even empty, uses the
         ' failure ones.
         If tb_status.Text = "Backup Successful" Then
-            betreff = CL_DB.Betreff_Auslesen(True)
-            body = CL_DB.Body_Auslesen(True)
+            betreff = DB.Betreff_Auslesen(True)
+            body = DB.Body_Auslesen(True)
             'Platzhalter Ersetzen
             betreff = Replace(betreff, "$status$", "successful")
             body = Replace(body, "$status$", "successful")
 
         Else
-            betreff = CL_DB.Betreff_Auslesen(False)
-            body = CL_DB.Body_Auslesen(False)
+            betreff = DB.Betreff_Auslesen(False)
+            body = DB.Body_Auslesen(False)
             'Platzhalter Ersetzen
             betreff = Replace(betreff, "$status$", "failed")
             body = Replace(body, "$status$", "failed")
@@ -41,16 +41,16 @@ Public Class Details
         body = Replace(body, "$computername$", My.Computer.Name)
         ' $detail$ is filled in the body only.
         body = Replace(body, "$detail$", tb_details.Text)
-        CL_DB.SMTP_Daten_auslesen()
-        test.smtp_server = CL_DB.smtp_server
-        test.smtp_user = CL_DB.smtp_user
-        test.smtp_password = CL_DB.smtp_password
-        test.from_name = CL_DB.from_name
-        test.from_mail = CL_DB.from_mail
+        DB.SMTP_Daten_auslesen()
+        test.smtp_server = DB.smtp_server
+        test.smtp_user = DB.smtp_user
+        test.smtp_password = DB.smtp_password
+        test.from_name = DB.from_name
+        test.from_mail = DB.from_mail
         test.Subject = betreff
         test.Body = body
-        test.port = CStr(CL_DB.port)
-        test.ssl = CL_DB.ssl
+        test.port = CStr(DB.port)
+        test.ssl = DB.ssl
         ' Only when Update_ID is not 999999 does the dialog get db_update 5 and this run's ID;
         ' with 999999 both keep whatever Testmail starts with.
         If Update_ID <> 999999 Then

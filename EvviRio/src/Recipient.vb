@@ -12,11 +12,11 @@ Public Class Recipient
     Private Sub BT_Add_Click(sender As Object, e As EventArgs) Handles BT_Add.Click
 
         Dim mail As New CL_Mail
-        Dim SQL As New CL_DB
+        Dim DB As New CL_DB
 
         If TXB_Mail.Text <> "" Then
             If mail.CheckMail(TXB_Mail.Text) Then
-                SQL.To_Mail_Eintragen(TXB_Mail.Text)
+                DB.To_Mail_Eintragen(TXB_Mail.Text)
             End If
         End If
 
@@ -26,12 +26,12 @@ Public Class Recipient
     End Sub
 
     Private Sub Mailto_einlesen()
-        Dim sql As New CL_DB
-        sql.To_Mails_auslesen()
+        Dim DB As New CL_DB
+        DB.To_Mails_auslesen()
 
         ' Row 0 holds the header, so the array has to_mail_counter + 1 rows and address i goes to
         ' row i + 1; three addresses fill rows 0 to 3.
-        Dim to_mail_list(sql.to_mail_counter, 1) As String
+        Dim to_mail_list(DB.to_mail_counter, 1) As String
         to_mail_list(0, 0) = "Color1"
         to_mail_list(0, 1) = "Mail to"
 
@@ -39,9 +39,9 @@ Public Class Recipient
         DGV_Mail_Addresses.Rows.Clear()
 
         Dim color As Integer = 0
-        For i = 0 To sql.to_mail_counter - 1
+        For i = 0 To DB.to_mail_counter - 1
             to_mail_list(i + 1, 0) = CStr(color)
-            to_mail_list(i + 1, 1) = sql.to_mail(i)
+            to_mail_list(i + 1, 1) = DB.to_mail(i)
             DGV_Mail_Addresses.Rows.Add(to_mail_list(i + 1, 1))
 
             If color = 1 Then
@@ -65,7 +65,7 @@ Public Class Recipient
 
     Private Sub BT_Delete_Click(sender As Object, e As EventArgs) Handles BT_Delete.Click
         Dim mail As New CL_Mail
-        Dim SQL As New CL_DB
+        Dim DB As New CL_DB
 
         ' An empty grid has no current row, so nothing is removed.
         If DGV_Mail_Addresses.CurrentRow Is Nothing Then Exit Sub
@@ -75,7 +75,7 @@ Public Class Recipient
         If DGV_Mail_Addresses.CurrentRow.Index >= 0 Then
             Dim s = DGV_Mail_Addresses.Item(0, row_index).Value.ToString
             ' The entry is removed by its address text from the first column, not by row position.
-            SQL.To_Mail_loeschen(DGV_Mail_Addresses.Item(0, row_index).Value.ToString)
+            DB.To_Mail_loeschen(DGV_Mail_Addresses.Item(0, row_index).Value.ToString)
 
             Mailto_einlesen()
         End If

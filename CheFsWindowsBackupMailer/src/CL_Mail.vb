@@ -62,7 +62,6 @@ Public Class CL_Mail
         BasicAuthenticationInfo.UserName = smtp_user
         BasicAuthenticationInfo.Password = smtp_password
 
-        Dim i As Integer = 0
         Dim j As Integer = 0
 
         htmlMsg.IsBodyHtml = False
@@ -119,18 +118,12 @@ Public Class CL_Mail
 
                     j = 0
 
-                    j = 0
-
                     If bcc_mail_counter > 0 Then
                         Do While j < bcc_mail_counter
                             htmlMsg.Bcc.Add(bcc_mail(j))
                             j = j + 1
                         Loop
                     End If
-
-                    j = 0
-
-                    j = 0
 
                     htmlMsg.Subject = MailBetreff
 

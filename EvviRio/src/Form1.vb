@@ -50,10 +50,7 @@ Public Class Form1
         Loop
 
         'sortierung
-        Dim d As ListSortDirection
-
-        d = ListSortDirection.Descending
-        dgv_data.Sort(dgv_data.Columns.Item("Start"), d)
+        dgv_data.Sort(dgv_data.Columns.Item("Start"), ListSortDirection.Descending)
 
     End Sub
 
@@ -133,7 +130,6 @@ Public Class Form1
         Dim ende As Integer = 0
         Dim Daten_bereinigt(z, 6) As String
         Dim dgv_start As Integer = 0
-        Dim time As Date = Date.Now
         Dim sp_pr_w As String = ""
         pruefer = 0
 
@@ -224,20 +220,6 @@ Public Class Form1
 
         Next
 
-        Dim c As New ArrayList
-
-        For i = 1 To Daten_2.GetUpperBound(0)
-            Dim x2(Daten_2.GetUpperBound(1)) As String
-            For y = 0 To Daten_2.GetUpperBound(1)
-
-                If y = 1 Or y = 3 Then
-                    x2(y) = Daten_2(i, y)
-                Else
-                    x2(y) = Daten_2(i, y)
-                End If
-            Next
-        Next
-
     End Sub
 
     Sub Button_Status_auslesen()
@@ -324,13 +306,12 @@ Public Class Form1
         ' This uses the clicked cell's row; a header (row -1) opens nothing. Column 5 is the
         ' hidden Message column.
         If e.RowIndex < 0 Then Exit Sub
-        Dim a As Integer = e.RowIndex
 
-        Details.tb_start.Text = dgv_data.Item(1, a).Value.ToString
-        Details.tb_status.Text = dgv_data.Item(2, a).Value.ToString
-        Details.tb_end.Text = dgv_data.Item(3, a).Value.ToString
-        Details.tb_details.Text = dgv_data.Item(5, a).Value.ToString
-        Details.Update_ID = dgv_data.Item(0, a).Value
+        Details.tb_start.Text = dgv_data.Item(1, e.RowIndex).Value.ToString
+        Details.tb_status.Text = dgv_data.Item(2, e.RowIndex).Value.ToString
+        Details.tb_end.Text = dgv_data.Item(3, e.RowIndex).Value.ToString
+        Details.tb_details.Text = dgv_data.Item(5, e.RowIndex).Value.ToString
+        Details.Update_ID = dgv_data.Item(0, e.RowIndex).Value
 
         Details.Show()
 

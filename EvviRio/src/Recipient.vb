@@ -50,21 +50,10 @@ Public Class Recipient
                 color = 1
             End If
         Next
-
-        Dim arr_counter As ArrayList = New ArrayList
-
-        For i = 1 To to_mail_list.GetUpperBound(0)
-            Dim arr(to_mail_list.GetUpperBound(1)) As String
-            For k = 0 To arr.Length - 1
-                arr(k) = to_mail_list(i, k)
-            Next
-            arr_counter.Add(arr)
-        Next
     End Sub
 
 
     Private Sub BT_Delete_Click(sender As Object, e As EventArgs) Handles BT_Delete.Click
-        Dim mail As New CL_Mail
         Dim DB As New CL_DB
 
         ' An empty grid has no current row, so nothing is removed.
@@ -73,7 +62,6 @@ Public Class Recipient
         Dim row_index = DGV_Mail_Addresses.CurrentRow.Index
 
         If DGV_Mail_Addresses.CurrentRow.Index >= 0 Then
-            Dim s = DGV_Mail_Addresses.Item(0, row_index).Value.ToString
             ' The entry is removed by its address text from the first column, not by row position.
             DB.To_Mail_loeschen(DGV_Mail_Addresses.Item(0, row_index).Value.ToString)
 

@@ -35,12 +35,9 @@ Public Class SMTP_Server
         test_mail.ShowDialog()
     End Sub
 
-    Private Sub tb_save_Click(sender As Object, e As EventArgs) Handles bt_save.Click
+    Private Sub bt_save_Click(sender As Object, e As EventArgs) Handles bt_save.Click
 
         Dim SMTP As New CL_DB
-        ' SelectedIndex is -1 when no entry is picked, and 0 to 2 follow the order of CB_TLS
-        ' items, so reordering that list changes the stored values.
-        Dim tls_index As Integer = CB_TLS.SelectedIndex
         SMTP.smtp_server = TXB_SMTPServer.Text
         SMTP.smtp_user = TXB_Username.Text
         SMTP.smtp_password = TXB_Password.Text
@@ -48,7 +45,9 @@ Public Class SMTP_Server
         SMTP.from_mail = TXB_FromMail.Text
         ' SMTP_ID stays 0 unless the caller sets it before saving.
         SMTP.smtp_id = SMTP_ID
-        SMTP.tls = tls_index
+        ' SelectedIndex is -1 when no entry is picked, and 0 to 2 follow the order of CB_TLS
+        ' items, so reordering that list changes the stored values.
+        SMTP.tls = CB_TLS.SelectedIndex
         ' Only an empty port falls back to "25"; other text is passed on unchecked.
         If TXB_Port.Text <> "" Then
             SMTP.port = TXB_Port.Text

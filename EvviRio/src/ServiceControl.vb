@@ -92,7 +92,6 @@ Public Class ServiceControl
 
     Function Dienst_existiert(Dienstname As String) As Boolean
         Dim b_Status_pruefung As Boolean = False
-        Dim sc As New ServiceProcess.ServiceController(Dienstname)
         Dim services As ServiceController() = System.ServiceProcess.ServiceController.GetServices()
 
         For Each service As ServiceController In services
